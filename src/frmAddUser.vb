@@ -1,0 +1,43 @@
+Public Class frmAddUser
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        DialogResult = Windows.Forms.DialogResult.OK
+        Dim xType As String = ""
+        ' The list holds only Regular and Administrator and cannot be typed into, so xType becomes
+        ' "0" or "1"; item text and cases must stay matched.
+        Select Case cbxType.Text
+            Case "Regular"
+                xType = "0"
+            Case "Administrator"
+                xType = "1"
+        End Select
+        mUsers.Add_User(txtUserName.Text, txtPassword.Text, xType)
+        frmMain.Refresh_List()
+        Me.Close()
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    Private Sub frmAddUser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Call Load_UserType()
+        txtPassword.Text = "1234"
+    End Sub
+
+#Region "LOAD"
+
+    Private Sub Load_UserType()
+        With cbxType.Items
+            .Add("Regular")
+            .Add("Administrator")
+        End With
+        ' Preselecting Regular makes that the default role.
+        cbxType.Text = "Regular"
+    End Sub
+
+
+#End Region
+
+End Class
