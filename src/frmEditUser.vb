@@ -88,7 +88,7 @@ Public Class frmEditUser
         If txtUserName.Text <> "" Then
             With WorkGroup.Users
 
-                .Item(userId) = txtUserName.Text
+                .Name(userId) = txtUserName.Text
 
                 If Sel_UserID = Cur_UserID Then
                     WG_Connect.User_Name = txtUserName.Text

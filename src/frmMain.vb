@@ -336,7 +336,7 @@ Public Class frmMain
         MU_CurLoggedUser()
 
         With WorkGroup.Users
-            txtMU_UserName.Text = .UserName(tempUserName)
+            txtMU_UserName.Text = .Name(tempUserName)
             Sel_UserPW = .PW(tempUserName)
             Sel_UserName = txtMU_UserName.Text
             Sel_UserID = tempUserName
@@ -356,7 +356,7 @@ Public Class frmMain
 
 
             ' On the user's own record, editing is allowed but deleting and logging in are not.
-            If .UserName(tempUserName) = Cur_UserName Then
+            If .Name(tempUserName) = Cur_UserName Then
                 'Log out, and edit myself
                 LoginMode_Off()
                 mnuUsersDelete.Enabled = False

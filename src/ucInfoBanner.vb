@@ -175,7 +175,7 @@ Public Class ucInfoBanner
 
     End Property
 
-    Public Sub Step1(ByVal strStepName As String)
+    Public Sub Step1(Optional ByVal strStepName As String = "")
 
         ProgressText("", strStepName)
         ' Value must stay within the bar's Minimum and Maximum (0 to 100 by default), so a pStep
@@ -189,7 +189,7 @@ Public Class ucInfoBanner
         pbProgress.Value = pStep2
 
     End Sub
-    Public Sub Step3(ByVal strStepName As String)
+    Public Sub Step3(Optional ByVal strStepName As String = "")
 
         ProgressText("", strStepName)
         pbProgress.Value = pStep3

@@ -226,11 +226,11 @@ Partial Public Class ucMessageList
                     dgvMain.Rows(intRowCount).Cells("time_sent").Value = mDateTime.Extract_Time(dr("date_sent").ToString)
 
                     Dim strSent_To_ID As String = dr("receiver_id")
-                    Dim strSent_To As String = WorkGroup.Users.Item(strSent_To_ID)
+                    Dim strSent_To As String = WorkGroup.Users.Name(strSent_To_ID)
                     dgvMain.Rows(intRowCount).Cells("sent_to").Value = strSent_To
 
                     Dim strSent_From_ID As String = dr("sender_id")
-                    Dim strSent_From As String = WorkGroup.Users.Item(strSent_From_ID)
+                    Dim strSent_From As String = WorkGroup.Users.Name(strSent_From_ID)
                     dgvMain.Rows(intRowCount).Cells("sent_from").Value = strSent_From
                     If dr("date_read").ToString = "" Then
                         dgvMain.Rows(intRowCount).Cells("first_name").Value = "--"
@@ -289,7 +289,7 @@ Partial Public Class ucMessageList
                     dgvMain.Rows(intRowCount).Cells("time_sent").Value = mDateTime.Extract_Time(dr("date_sent").ToString)
 
                     Dim str_Sent_To_ID As String = dr("receiver_id")
-                    Dim str_Sent_To As String = WorkGroup.Users.Item(str_Sent_To_ID)
+                    Dim str_Sent_To As String = WorkGroup.Users.Name(str_Sent_To_ID)
                     dgvMain.Rows(intRowCount).Cells("sent_to").Value = str_Sent_To
                     dgvMain.Rows(intRowCount).Cells("first_name").Value = dr("first_name").ToString
                     dgvMain.Rows(intRowCount).Cells("last_name").Value = dr("last_name").ToString
@@ -333,7 +333,7 @@ Partial Public Class ucMessageList
 
 
                     Dim strSent_From_ID As String = dr("sender_id")
-                    Dim strSent_From As String = WorkGroup.Users.Item(strSent_From_ID)
+                    Dim strSent_From As String = WorkGroup.Users.Name(strSent_From_ID)
                     dgvMain.Rows(intRowCount).Cells("sent_from").Value = strSent_From
 
                     If dr("date_read").ToString = "" Then

@@ -39,6 +39,42 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+        Public Property alerts_popup_location() As Integer
+            Get
+                Return CType(Me("alerts_popup_location"), Integer)
+            End Get
+            Set(ByVal value As Integer)
+                Me("alerts_popup_location") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+        Public Property alerts_popup_location_x() As Integer
+            Get
+                Return CType(Me("alerts_popup_location_x"), Integer)
+            End Get
+            Set(ByVal value As Integer)
+                Me("alerts_popup_location_x") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+        Public Property alerts_popup_location_y() As Integer
+            Get
+                Return CType(Me("alerts_popup_location_y"), Integer)
+            End Get
+            Set(ByVal value As Integer)
+                Me("alerts_popup_location_y") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
