@@ -185,7 +185,7 @@ Public Module mGlobal
             If My.Computer.Info.OSFullName.Contains("XP") = True Then
                 strLAN_IP = Dns.GetHostAddresses(strHostName)(0).ToString
             Else
-                strLAN_IP = Dns.GetHostAddresses(strHostName)(1).ToString
+                strLAN_IP = Dns.GetHostAddresses(strHostName)(0).ToString
             End If
         Catch
             MsgBox("Unable to Return your IP Address", MsgBoxStyle.Critical)
