@@ -54,6 +54,9 @@ Friend Module Ui
             If box.GetType().Name = "MessageBoxForm" AndAlso box.Visible Then
                 Boxes.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
                 box.DialogResult = Answer
+            ElseIf box.GetType().Name = "DialogForm" AndAlso box.Visible Then
+                ' A file or folder dialog: the test set its file or folder before opening it.
+                box.DialogResult = DialogResult.OK
             End If
         Next
     End Sub
@@ -85,15 +88,25 @@ Friend Module Ui
     ''' then logged in as its administrator. Returns the workgroup file's path.
     ''' </summary>
     Public Function NewWorkgroup(ByVal strName As String, ByVal strAdmin As String, ByVal strPassword As String) As String
-        Dim strPath As String = TempDir & "\" & Guid.NewGuid().ToString("N") & "\" & strName & "." & WG_FileExt
         Main.mnuFileNewWorkGroup.PerformClick()
         With Forms.frmNewWG
             .txtName.Text = strName
-            .txtFilePath.Text = strPath
+            .fbdFilePath.SelectedPath = IO.Path.Combine(TempDir, Guid.NewGuid().ToString("N"))
+            .btnBrowse.PerformClick()
+            NewWorkgroup = .txtFilePath.Text
             .txtUserName.Text = strAdmin
             .txtPassword.Text = strPassword
             .btnOK.PerformClick()
         End With
-        Return strPath
     End Function
+End Module
+
+Friend Module Timers
+    ''' <summary>
+    ''' Runs one tick of a form's timer handler, as its timer would.
+    ''' </summary>
+    Public Sub Tick(ByVal frmForm As Form, ByVal strHandler As String)
+        frmForm.GetType().GetMethod(strHandler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            .Invoke(frmForm, {frmForm, EventArgs.Empty})
+    End Sub
 End Module

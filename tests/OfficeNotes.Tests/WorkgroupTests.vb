@@ -17,4 +17,26 @@ Public Class WorkgroupTests
                    Assert.Equal(strPath, WG_Connect.FilePath)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub NewWorkgroup_ReportsEmptyFieldsAndCreatesNothing()
+        Ui.Run(Sub()
+                   Dim strBefore As String = WG_Connect.FilePath
+                   Main.mnuFileNewWorkGroup.PerformClick()
+                   With Forms.frmNewWG
+                       .txtName.Text = "Empty"
+                       .txtPassword.Text = ""
+                       .btnOK.PerformClick()
+                       Assert.True(.Visible)
+                       .Close()
+                   End With
+
+                   Assert.Equal(1, Boxes.Count)
+                   Assert.Contains("The 'File Path' Text Box field can not be empty.", Boxes(0))
+                   Assert.Contains("The 'User Name' Text Box field can not be empty.", Boxes(0))
+                   Assert.Contains("The 'Password' Text Box field can not be empty.", Boxes(0))
+                   Assert.DoesNotContain("'Name'", Boxes(0))
+                   Assert.Equal(strBefore, WG_Connect.FilePath)
+               End Sub)
+    End Sub
 End Class
