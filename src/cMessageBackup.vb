@@ -104,7 +104,7 @@ Public Class cMessageBackup
                 End With
             End Using
         Else
-            My.Computer.FileSystem.DeleteFile(mFilePath, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+            My.Computer.FileSystem.DeleteFile(mFilePath)
         End If
     End Sub
 

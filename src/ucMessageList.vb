@@ -391,6 +391,8 @@ Partial Public Class ucMessageList
             If (blnDisplayRecord) Then
                 RaiseEvent Select_Row_Tabbed(Me, args)
             End If
+        Else
+            Selected_ID = ""
         End If
     End Sub
     Public Function Get_Message() As String

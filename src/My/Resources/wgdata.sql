@@ -14,5 +14,5 @@ INSERT INTO idx VALUES ('0000000001', 'users', '0000000000'), ('0000000002', 'me
     ('0000000003', 'computers', '0000000000');
 INSERT INTO users (id, status) VALUES ('0', '0');
 INSERT INTO computers (id) VALUES ('0');
-INSERT INTO messages (id, date_sent, date_read, sender_id, receiver_id, archive_status)
-    VALUES ('0', '2000-01-01 00:00:00', '2000-01-01 00:00:00', '0000000001', '0000000001', 'deleted');
+INSERT INTO messages (id, date_sent, sender_id, receiver_id, archive_status)
+    VALUES ('0', '2000-01-01 00:00:00', '0000000001', '0000000001', 'deleted');
