@@ -46,3 +46,17 @@ Friend Module Steps
         Return mlList.dgvMain.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(strColumn).Value)).ToArray()
     End Function
 End Module
+
+Friend Module Scenes
+    ''' <summary>
+    ''' A workgroup of alice (its administrator, 0000000001) and bob (0000000002), in which bob has
+    ''' sent alice one message. The program is left logged in as bob.
+    ''' </summary>
+    Public Function BobHasWrittenToAlice(ByVal strName As String) As String
+        Dim strPath As String = NewWorkgroup(strName, "alice", "pw1")
+        JoinWorkgroup(strPath, "bob", "pw2")
+        TakeMessage("alice", "Carol", "Caller", "555-0100", "Widgets", "Call back")
+        Main.btnTM_Send.PerformClick()
+        Return strPath
+    End Function
+End Module
