@@ -133,6 +133,7 @@ Public Class cMessageBackup
         Dim ls_Receiver_ID As String
         Dim ls_MBT As cMessageBackupItem
         Dim lb_FileExists As Boolean = My.Computer.FileSystem.FileExists(mFilePath)
+        mCol.Clear()
         If lb_FileExists Then
             Using ls_Reader As System.Xml.XmlReader = _
                   System.Xml.XmlReader.Create(Me.mFilePath, ls_Settings)

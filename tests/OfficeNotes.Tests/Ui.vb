@@ -33,6 +33,8 @@ Friend Module Ui
             mWork.Add(Sub()
                           Answer = DialogResult.OK
                           Boxes.Clear()
+                          ' Each test starts without the drafts of the one before.
+                          IO.File.Delete(IO.Path.Combine(TempDir, "messages.mbk"))
                           Using watcher As New Windows.Forms.Timer With {.Interval = 50}
                               AddHandler watcher.Tick, AddressOf AnswerBoxes
                               watcher.Start()
@@ -68,6 +70,7 @@ Friend Module Ui
         WG_Connect.WGC_FilePath = TempDir & "\start.wgc"
         MsgBackup.FilePath = TempDir & "\messages.mbk"
         Main.Show()
+        Main.WindowState = FormWindowState.Normal
         Forms.frmStart.Close()
     End Sub
 
