@@ -466,7 +466,7 @@ Partial Public Class ucMessageList
         Dim intNumOfMessages As Integer = 0
         Dim t As String = "messages"
         Dim strSQL As String
-        strSQL = "SELECT * FROM messages WHERE receiver_id = '" & Cur_UserID & "'"
+        strSQL = "SELECT * FROM messages WHERE receiver_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "'"
         DS.Clear()
         Try
             DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.wgd.ConnStr)
