@@ -528,7 +528,7 @@ Partial Public Class ucMessageList
             intPageSize = mResultsPerPage
             'Taking all available records up to the page size of the current page , with record counter set to top, and in ascending order (last record first) 
             'Filtering the last inverted 0 to pagesize records, in ascending order (last record first), 
-            strSQL = "SELECT * FROM (SELECT TOP " & CType(intPageSize, String) & " * FROM (SELECT TOP " & CType(intStartRecord, String) & " * FROM messages" & strSQL_Filter & " ORDER BY date_sent DESC) AS tbl1 ORDER BY date_sent ASC) AS tbl2 ORDER by date_sent DESC"
+            strSQL = "SELECT * FROM (SELECT TOP " & CType(intPageSize, String) & " * FROM (SELECT TOP " & CType(intStartRecord, String) & " * FROM messages " & strSQL_Filter & "ORDER BY date_sent DESC) AS tbl1 ORDER BY date_sent ASC) AS tbl2 ORDER by date_sent DESC"
             blnExitFunction = True
         End If
 
@@ -540,12 +540,12 @@ Partial Public Class ucMessageList
                 intStartRecord = mNumOfResults
             End If
 
-            intPageSize = (mCurPage * mResultsPerPage) - intStartRecord
+            intPageSize = intStartRecord - ((mCurPage - 1) * mResultsPerPage)
             If intPageSize = 0 Then
                 intPageSize = mResultsPerPage
             End If
 
-            strSQL = "SELECT * FROM (SELECT TOP " & CType(intPageSize, String) & " * FROM (SELECT TOP " & CType(intStartRecord, String) & " * FROM messages" & strSQL_Filter & " ORDER BY date_sent DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER by date_sent DESC"
+            strSQL = "SELECT * FROM (SELECT TOP " & CType(intPageSize, String) & " * FROM (SELECT TOP " & CType(intStartRecord, String) & " * FROM messages " & strSQL_Filter & "ORDER BY date_sent DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER by date_sent DESC"
             blnExitFunction = True
         End If
         Return strSQL
