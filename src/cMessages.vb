@@ -196,6 +196,7 @@ Public Class cMessages
         strID = ""
         Dim strLoad As String = "SELECT * FROM " & Me.mWGD.TableName
         With Me.mWGD
+            .DS.Clear()
             .DA = New OleDb.OleDbDataAdapter(strLoad, .ConnStr)
             .DA.Fill(.DS, .TableName)
             .DR = .DS.Tables(.TableName).Rows(0)
