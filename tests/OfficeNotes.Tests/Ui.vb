@@ -69,6 +69,13 @@ Friend Module Ui
     Private Sub StartProgram()
         WG_Connect.WGC_FilePath = TempDir & "\start.wgc"
         MsgBackup.FilePath = TempDir & "\messages.mbk"
+        StartMain()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the main window as the program's start does.
+    ''' </summary>
+    Public Sub StartMain()
         Main.Show()
         Main.WindowState = FormWindowState.Normal
         Forms.frmStart.Close()
