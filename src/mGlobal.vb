@@ -224,11 +224,27 @@ Public Module mGlobal
         ProcMng_ThisProcID = Process.GetCurrentProcess.Id
         ProcMng_ProcName = System.IO.Path.GetFileNameWithoutExtension(ProcMng_ModuleName)
 
-        If Process.GetProcessesByName(ProcMng_ProcName).Length > 1 Then
+        If Process.GetProcesses.Count(Function(objProcess) Get_ProcessName(objProcess) = ProcMng_ProcName) > 1 Then
             bRunning = True
         End If
 
         Return bRunning
+    End Function
+
+    ''' <summary>
+    ''' The name of a process. Mono names another program that it runs after its own binary
+    ''' (mono-sgen); that program's name is then the assembly on its command line.
+    ''' </summary>
+    Public Function Get_ProcessName(ByVal objProcess As Process) As String
+        Dim strCmdLine As String = "/proc/" & objProcess.Id & "/cmdline"
+        If objProcess.ProcessName.StartsWith("mono") AndAlso My.Computer.FileSystem.FileExists(strCmdLine) Then
+            For Each strArg As String In My.Computer.FileSystem.ReadAllText(strCmdLine).Split(ControlChars.NullChar)
+                If strArg.EndsWith(".exe", StringComparison.OrdinalIgnoreCase) Then
+                    Return System.IO.Path.GetFileNameWithoutExtension(strArg)
+                End If
+            Next
+        End If
+        Return objProcess.ProcessName
     End Function
 
     Public Sub killProcess(ByRef strProcessToKill As String)
@@ -237,7 +253,7 @@ Public Module mGlobal
         Dim i As Integer
 
         For i = 0 To objProcessList.GetUpperBound(0)
-            If objProcessList(i).ProcessName = strProcessToKill And objProcessList(i).Id <> ProcMng_ThisProcID Then
+            If Get_ProcessName(objProcessList(i)) = strProcessToKill And objProcessList(i).Id <> ProcMng_ThisProcID Then
                 objProcessList(i).Kill()
             End If
         Next
@@ -257,7 +273,7 @@ Public Module mGlobal
         Dim i As Integer
 
         For i = 0 To objProcessList.GetUpperBound(0)
-            If objProcessList(i).ProcessName = ProcMng_ProcName And objProcessList(i).Id <> ProcMng_ThisProcID Then
+            If Get_ProcessName(objProcessList(i)) = ProcMng_ProcName And objProcessList(i).Id <> ProcMng_ThisProcID Then
                 intProcID = objProcessList(i).Id
             End If
         Next

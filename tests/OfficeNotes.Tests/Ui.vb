@@ -73,9 +73,10 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
-    ''' Shows the main window as the program's start does.
+    ''' Shows the main window as a new start of the program does.
     ''' </summary>
     Public Sub StartMain()
+        IsAppInit = False
         Main.Show()
         Main.WindowState = FormWindowState.Normal
         Forms.frmStart.Close()
