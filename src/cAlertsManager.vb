@@ -15,7 +15,7 @@ Public Class cAlertsManager
     End Sub
 
     Public Sub Send_MSG(ByVal strUserID As String)
-        My.Computer.FileSystem.WriteAllText(FlagPath(strUserID, "msg"), Date.Now.ToString, False)
+        Raise(FlagPath(strUserID, "msg"))
     End Sub
 
     Public Function New_MSG(ByVal strUserID As String) As Boolean
@@ -23,11 +23,11 @@ Public Class cAlertsManager
     End Function
 
     Public Sub Clear_MSG(ByVal strUserID As String)
-        If New_MSG(strUserID) Then My.Computer.FileSystem.DeleteFile(FlagPath(strUserID, "msg"))
+        Lower(FlagPath(strUserID, "msg"))
     End Sub
 
     Public Sub Send_CFN(ByVal strUserID As String)
-        My.Computer.FileSystem.WriteAllText(FlagPath(strUserID, "cfn"), Date.Now.ToString, False)
+        Raise(FlagPath(strUserID, "cfn"))
     End Sub
 
     Public Function New_CFN(ByVal strUserID As String) As Boolean
@@ -35,10 +35,18 @@ Public Class cAlertsManager
     End Function
 
     Public Sub Clear_CFN(ByVal strUserID As String)
-        If New_CFN(strUserID) Then My.Computer.FileSystem.DeleteFile(FlagPath(strUserID, "cfn"))
+        Lower(FlagPath(strUserID, "cfn"))
     End Sub
 
     Private Function FlagPath(ByVal strUserID As String, ByVal strKind As String) As String
         Return mstrAlertsDir & "\" & strUserID & "." & strKind
     End Function
+
+    Private Sub Raise(ByVal strFlag As String)
+        My.Computer.FileSystem.WriteAllText(strFlag, Date.Now.ToString, False)
+    End Sub
+
+    Private Sub Lower(ByVal strFlag As String)
+        If My.Computer.FileSystem.FileExists(strFlag) Then My.Computer.FileSystem.DeleteFile(strFlag)
+    End Sub
 End Class
