@@ -39,11 +39,7 @@ Public Class SentTests
     <Fact>
     Public Sub SendTo_ChangesTheRecipientOfAnUnreadMessage()
         Ui.Run(Sub()
-                   Dim strPath As String = NewWorkgroup("Change", "alice", "pw1")
-                   JoinWorkgroup(strPath, "dan", "pw3")
-                   JoinWorkgroup(strPath, "bob", "pw2")
-                   TakeMessage("alice", "Carol", "Caller", "555-0100", "Widgets", "Call back")
-                   Main.btnTM_Send.PerformClick()
+                   BobHasWrittenToAlice("Change", "dan")
                    Main.tcMain.SelectedTab = Main.tpSentMessages
 
                    Main.btnSM_SendTo.PerformClick()
@@ -69,11 +65,7 @@ Public Class SentTests
     <Fact>
     Public Sub SendTo_ForwardsAReceivedMessageAndKeepsIt()
         Ui.Run(Sub()
-                   Dim strPath As String = NewWorkgroup("Forward", "alice", "pw1")
-                   JoinWorkgroup(strPath, "dan", "pw3")
-                   JoinWorkgroup(strPath, "bob", "pw2")
-                   TakeMessage("alice", "Carol", "Caller", "555-0100", "Widgets", "Call back")
-                   Main.btnTM_Send.PerformClick()
+                   BobHasWrittenToAlice("Forward", "dan")
                    LoginAs("alice", "pw1")
                    Main.tcMain.SelectedTab = Main.tpMyMessages
                    Main.mvMyMsg.btnRead.PerformClick()

@@ -50,10 +50,12 @@ End Module
 Friend Module Scenes
     ''' <summary>
     ''' A workgroup of alice (its administrator, 0000000001) and bob (0000000002), in which bob has
-    ''' sent alice one message. The program is left logged in as bob.
+    ''' sent alice one message. A user named in strAlsoJoins (password "pw3") joins before bob and
+    ''' takes 0000000002, bob then 0000000003. The program is left logged in as bob.
     ''' </summary>
-    Public Function BobHasWrittenToAlice(ByVal strName As String) As String
+    Public Function BobHasWrittenToAlice(ByVal strName As String, Optional ByVal strAlsoJoins As String = "") As String
         Dim strPath As String = NewWorkgroup(strName, "alice", "pw1")
+        If strAlsoJoins <> "" Then JoinWorkgroup(strPath, strAlsoJoins, "pw3")
         JoinWorkgroup(strPath, "bob", "pw2")
         TakeMessage("alice", "Carol", "Caller", "555-0100", "Widgets", "Call back")
         Main.btnTM_Send.PerformClick()
