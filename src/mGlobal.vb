@@ -234,17 +234,22 @@ Public Module mGlobal
     ''' <summary>
     ''' The name of a process. Mono names another program that it runs after its own binary
     ''' (mono-sgen); that program's name is then the assembly on its command line.
+    ''' A process that has ended while it is read has no name.
     ''' </summary>
     Public Function Get_ProcessName(ByVal objProcess As Process) As String
         Dim strCmdLine As String = "/proc/" & objProcess.Id & "/cmdline"
-        If objProcess.ProcessName.StartsWith("mono") AndAlso My.Computer.FileSystem.FileExists(strCmdLine) Then
-            For Each strArg As String In My.Computer.FileSystem.ReadAllText(strCmdLine).Split(ControlChars.NullChar)
-                If strArg.EndsWith(".exe", StringComparison.OrdinalIgnoreCase) Then
-                    Return System.IO.Path.GetFileNameWithoutExtension(strArg)
-                End If
-            Next
-        End If
-        Return objProcess.ProcessName
+        Try
+            If objProcess.ProcessName.StartsWith("mono") AndAlso My.Computer.FileSystem.FileExists(strCmdLine) Then
+                For Each strArg As String In My.Computer.FileSystem.ReadAllText(strCmdLine).Split(ControlChars.NullChar)
+                    If strArg.EndsWith(".exe", StringComparison.OrdinalIgnoreCase) Then
+                        Return System.IO.Path.GetFileNameWithoutExtension(strArg)
+                    End If
+                Next
+            End If
+            Return objProcess.ProcessName
+        Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex Is System.IO.IOException
+            Return ""
+        End Try
     End Function
 
     Public Sub killProcess(ByRef strProcessToKill As String)

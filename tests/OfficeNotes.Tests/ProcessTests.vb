@@ -24,4 +24,12 @@ Public Class ProcessTests
                    End Try
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ProcessThatHasEnded_IsNotThisProgram()
+        Dim ended As Process = Process.Start(New ProcessStartInfo("mono", "--version") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        ended.StandardOutput.ReadToEnd()
+        ended.WaitForExit()
+        Assert.Equal("", Get_ProcessName(ended))
+    End Sub
 End Class
