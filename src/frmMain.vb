@@ -87,15 +87,17 @@ Public Class frmMain
         ARP.RestoreDefaults()
     End Sub
     ''' <summary>
-    ''' This always hides the window and shows the tray icon. The close goes through only when
-    ''' CloseApp was set first, which happens only after the Yes answer in mnuFileExit_Click.
+    ''' This hides the window and shows the tray icon. The close goes through only when
+    ''' CloseApp was set first, which happens only after the Yes answer in mnuFileExit_Click; the
+    ''' tray icon is then let go before the program ends.
     ''' </summary>
     Private Sub frmMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        'hide the form instead of closing
-        Call Notify_HideForm()
         If CloseApp Then
             e.Cancel = False
+            niMain.Dispose()
         Else
+            'hide the form instead of closing
+            Call Notify_HideForm()
             e.Cancel = True
         End If
     End Sub

@@ -138,6 +138,7 @@ Public Class ScreenTests
                    Main.mnuFileExit.PerformClick()
                    Assert.Equal({"Close Application?", "Close Application?"}, Boxes.ToArray())
                    Assert.True(frmOld.IsDisposed)
+                   Assert.False(frmOld.niMain.Visible)
                    Ui.StartMain()
                End Sub)
     End Sub
