@@ -35,7 +35,7 @@ Public Class cDataConnection
 
         If blnDirectoryExists = True Then
             blnFileExists = My.Computer.FileSystem.FileExists(mstrFilePath)
-            blnValid = True
+            blnValid = blnFileExists
         End If
 
         Return blnValid

@@ -82,20 +82,24 @@ Public Class LoadStartTests
     End Sub
 
     <Fact>
-    Public Sub Start_RetriesUntilTheWorkgroupFolderIsReachable()
+    Public Sub Start_RetriesUntilTheWorkgroupFileIsReachable()
         Ui.Run(Sub()
                    Dim strPath As String = NewWorkgroup("Later", "alice", "pw1")
                    Dim strLater As String = IO.Path.Combine(TempDir, Guid.NewGuid().ToString("N"), "Later.wgd")
                    WG_Connect.FilePath = strLater
                    WG_Connect.Save()
                    Cur_UserName = ""
+                   ' The folder is there, the file is not.
+                   IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(strLater))
+                   Assert.False(New cDataConnection(strLater).IsConnected())
 
                    Main.App_Load()
                    Assert.Equal("Trying To Connect: Please Wait... ", Main.statPanel1.Text)
                    Assert.True(Main.tmrInitApp.Enabled)
+                   Assert.Empty(Boxes)
 
-                   IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(strLater))
                    IO.File.Copy(strPath.Replace("\", "/"), strLater)
+                   Assert.True(New cDataConnection(strLater).IsConnected())
                    Tick(Main, "tmrInitApp_Tick")
 
                    Assert.False(Main.tmrInitApp.Enabled)
