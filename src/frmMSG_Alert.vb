@@ -1,13 +1,13 @@
 ''' <summary>
 ''' Pop-up that tells the logged-in user how many new messages wait. It opens at the position that
-''' mAlerts stored in My.Settings.
+''' mAlerts stored in My.Settings. It opens with no count: its callers run UpdateMSG when the count
+''' differs from CountNewMSG, and reload the lists then.
 ''' </summary>
 Public Class frmMSG_Alert
     Public MSG_Count As Integer
 
     Private Sub frmMSG_Alert_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Location = New Point(My.Settings.alerts_popup_location_x, My.Settings.alerts_popup_location_y)
-        UpdateMSG()
     End Sub
 
     ''' <summary>

@@ -27,9 +27,26 @@ Public Class MessageTests
                    Assert.Equal({"NEW!"}, Cells(Main.mlMyMsg, "status"))
                    Assert.Equal({"--"}, Cells(Main.mlMyMsg, "first_name"))
                    Assert.Equal({"bob"}, Cells(Main.mlMyMsg, "sent_from"))
-                   Tick(Main, "tmrMain_Tick")
-                   Assert.True(Forms.frmMSG_Alert.Visible)
-                   Assert.Equal(1, Forms.frmMSG_Alert.MSG_Count)
+                   Assert.True(Boxes.Count = 0, String.Join("|", Boxes))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Arrival_IsListedWhenTheTimerShowsTheAlert()
+        Ui.Run(Sub()
+                   Dim strPath As String = NewWorkgroup("Arrival", "alice", "pw1")
+                   JoinWorkgroup(strPath, "bob", "pw2")
+                   Assert.Empty(Cells(Main.mlMyMsg, "status"))
+
+                   ' alice's computer sends bob a message, then another.
+                   For intSent As Integer = 1 To 2
+                       MSG_Send("Carol", "Caller", "555-010" & intSent, "Widgets", "Call back", "0000000001", "0000000002")
+                       Tick(Main, "tmrMain_Tick")
+
+                       Assert.True(Forms.frmMSG_Alert.Visible)
+                       Assert.Equal("You have " & intSent & " new message(s).", Forms.frmMSG_Alert.lblMSG.Text)
+                       Assert.Equal(intSent, Cells(Main.mlMyMsg, "status").Length)
+                   Next
                    Forms.frmMSG_Alert.Close()
                    Assert.True(Boxes.Count = 0, String.Join("|", Boxes))
                End Sub)
