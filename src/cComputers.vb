@@ -80,6 +80,9 @@ Public Class cComputers
                 .DR.Item(DF_LAN_IP) = strLAN_IP
                 .DR.Item(DF_WEB_IP) = strWEB_IP
             Catch ex As Exception
+                MessageBox.Show("Error Occurred: " & ex.Message)
+                .DR.CancelEdit()
+                Return ""
             End Try
             .DR.EndEdit()
 
@@ -104,6 +107,7 @@ Public Class cComputers
                 End If
             Catch ex As Exception
                 MessageBox.Show("Error Occurred: " & ex.Message)
+                strID = ""
             End Try
         End With
 

@@ -47,7 +47,7 @@ Public Class cDataConnection
     End Sub
 
     Public Sub Save()
-        SaveAs(mstrFilePath)
+        If Not My.Computer.FileSystem.FileExists(mstrFilePath) Then SaveAs(mstrFilePath)
     End Sub
 
     Public Function Get_Info() As String
@@ -131,6 +131,9 @@ Public Class cDataConnection
                 .DR = .DS.Tables(.TableName).Rows(0)
             Catch oleEx As OleDbException
                 MessageBox.Show("Error loading " & strFieldName & " of " & .TableName & " data: " & oleEx.Message)
+                Return strValue
+            Catch ex As IndexOutOfRangeException
+                Return strValue
             End Try
 
             Try
@@ -155,6 +158,8 @@ Public Class cDataConnection
                 .DR = .DS.Tables(.TableName).Rows(0)
             Catch oleEx As OleDbException
                 MessageBox.Show("Error loading " & strFieldName & " of " & .TableName & " data: " & oleEx.Message)
+            Catch ex As IndexOutOfRangeException
+                Exit Sub
             End Try
 
             .DR.BeginEdit()
@@ -221,6 +226,8 @@ Public Class cDataConnection
                 DR = DS.Tables(TableName).Rows(0)
             Catch oleEx As OleDbException
                 MessageBox.Show("Error loading record # " & strID & " of " & TableName & ": " & oleEx.Message)
+            Catch ex As IndexOutOfRangeException
+                Exit Sub
             End Try
 
             Try
@@ -294,6 +301,8 @@ Public Class cDataConnection
                 .DR = .DS.Tables(.TableName).Rows(0)
             Catch oleEx As OleDbException
                 MessageBox.Show("Error loading SQL ROW [" & strSQL & "]" & oleEx.Message)
+            Catch ex As IndexOutOfRangeException
+                .DR = .DS.Tables(.TableName).NewRow
             End Try
         End With
 
@@ -310,7 +319,7 @@ Public Class cDataConnection
     End Function
 
     Public Sub Set_PrimeKey()
-        Dim ocolPrimeKey(2) As DataColumn
+        Dim ocolPrimeKey(0) As DataColumn
         Dim strSQL As String = "SELECT * FROM " & TableName
         Dim daTemp As New OleDbDataAdapter(strSQL, ConnStr)
 

@@ -21,6 +21,7 @@ Public Class cInputChecker
         Dim ListItem As cInputItem
 
         mblnHasErrors = False
+        mErrorString = ""
         For Each ListItem In Me
             If ListItem.Result = cInputItem.InputCheckResult.icrERROR Then
                 mblnHasErrors = True
@@ -92,7 +93,7 @@ Public Class cInputChecker
     Public Function Add(ByVal strName As String, ByRef InputObject As Object, ByVal CheckForWhat As cInputItem.TypeOfCheck, Optional ByVal Arg1 As String = "", Optional ByVal Arg2 As String = "") As cInputItem
         Dim objListItem As New cInputItem(strName, InputObject, CheckForWhat, Arg1, Arg2)
         With objListItem
-            Call mCol.Add(objListItem, .Name)
+            Call mCol.Add(objListItem, If(mCol.Contains(.Name), Nothing, .Name))
         End With
         Add = objListItem
     End Function

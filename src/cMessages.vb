@@ -186,9 +186,9 @@ Public Class cMessages
         End Set
     End Property
     ''' <summary>
-    ''' Inserts a message and returns its generated id. Returns "" if a field assignment throws,
-    ''' because that exception is swallowed. Rows(0) means the table must already hold at least one
-    ''' row.
+    ''' Inserts a message and returns its generated id. If a field assignment throws, the error is
+    ''' shown, nothing is stored and "" is returned. Rows(0) means the table must already hold at
+    ''' least one row.
     ''' </summary>
     Public Function Add(ByVal strFirst_Name As String, ByVal strLast_Name As String, ByVal strPhone As String, ByVal strCompany As String, ByVal strNotes As String, ByVal strDate_Sent As String, ByVal strSenderID As String, ByVal strReceiverID As String)
         Dim strID As String
@@ -229,6 +229,9 @@ Public Class cMessages
                 ' left unset.
                 .DR(Me.DF_ArchiveStatus) = Me.AS_Active
             Catch ex As Exception
+                MessageBox.Show("Error Occurred: " & ex.Message)
+                .DR.CancelEdit()
+                Return ""
             End Try
             .DR.EndEdit()
 
@@ -257,6 +260,7 @@ Public Class cMessages
                 End If
             Catch ex As Exception
                 MessageBox.Show("Error Occurred: " & ex.Message)
+                strID = ""
             End Try
         End With
         Return strID
@@ -310,6 +314,8 @@ Public Class cMessages
                 .DR = .DS.Tables(.TableName).Rows(0)
             Catch ex As OleDb.OleDbException
                 MessageBox.Show("SQL ERROR: " & ex.Message)
+            Catch ex As IndexOutOfRangeException
+                Exit Sub
             End Try
 
             .DR.BeginEdit()
@@ -320,6 +326,9 @@ Public Class cMessages
                 .DR(Me.DF_Company) = xMSG.Company
                 .DR(Me.DF_Notes) = xMSG.Notes
             Catch ex As Exception
+                MessageBox.Show("Error Occurred: " & ex.Message)
+                .DR.CancelEdit()
+                Exit Sub
             End Try
             .DR.EndEdit()
 
@@ -382,6 +391,8 @@ Public Class cMessages
 
             Catch ex As OleDb.OleDbException
                 MessageBox.Show("Error loading " & strField & " of " & .TableName & " data: " & ex.Message)
+            Catch ex As IndexOutOfRangeException
+                Exit Sub
             End Try
             .DR.BeginEdit()
             Try

@@ -109,6 +109,9 @@ Public Class cUsers
                     .DR.Item("role") = strRole
                 End If
             Catch ex As Exception
+                MessageBox.Show("Error Occurred: " & ex.Message)
+                .DR.CancelEdit()
+                Return ""
             End Try
             .DR.EndEdit()
 
@@ -133,6 +136,7 @@ Public Class cUsers
                 End If
             Catch ex As Exception
                 MessageBox.Show("Error Occurred: " & ex.Message)
+                strID = ""
             End Try
         End With
 
@@ -153,6 +157,9 @@ Public Class cUsers
                 .DR = .DS.Tables(.TableName).Rows(0)
             Catch oleEx As OleDbException
                 MessageBox.Show("Error loading " & .FilePath & " of " & .TableName & " data: " & oleEx.Message)
+                Return strUSR_ID
+            Catch ex As IndexOutOfRangeException
+                Return strUSR_ID
             End Try
 
             Try

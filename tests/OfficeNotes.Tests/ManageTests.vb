@@ -71,6 +71,21 @@ Public Class ManageTests
     End Sub
 
     <Fact>
+    Public Sub Delete_OfAMessageThatAnotherComputerDeletedReloadsTheList()
+        Ui.Run(Sub()
+                   Dim frmManage As frmManageMSG = OpenManage("DeletedElsewhere")
+                   SelectMessage(frmManage, "M1")
+                   Call New cWorkGroup(WorkGroup.WGD.FilePath).Messages.Delete(frmManage.mlMessages.Selected_ID)
+                   Answer = DialogResult.Yes
+                   frmManage.btnDelete.PerformClick()
+
+                   Assert.Equal({"Are you sure you want to delete this message?"}, Boxes.ToArray())
+                   Assert.Equal({"M2", "N1"}, Shown(frmManage))
+                   frmManage.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RegularUser_SeesOnlyTheMessagesAddressedToThem()
         Ui.Run(Sub()
                    OpenManage("Locked").Close()

@@ -65,6 +65,31 @@ Public Class ReadTests
     End Sub
 
     <Fact>
+    Public Sub Message_ThatAnotherComputerDeleted_IsRemovedAndReadWithoutAnError()
+        Ui.Run(Sub()
+                   Dim strPath As String = BobHasWrittenToAlice("Elsewhere")
+                   TakeMessage("alice", "Dave", "Caller", "555-0101", "Gadgets", "Second")
+                   Main.btnTM_Send.PerformClick()
+                   LoginAs("alice", "pw1")
+                   Main.tcMain.SelectedTab = Main.tpMyMessages
+                   Dim wgElsewhere As New cWorkGroup(strPath)
+
+                   Main.mvMyMsg.btnRead.PerformClick()
+                   Main.mlMyMsg.SelectRecord(New DataGridViewCellEventArgs(1, 0))
+                   wgElsewhere.Messages.Delete(Main.mlMyMsg.Selected_ID)
+                   Answer = DialogResult.Yes
+                   Main.btnMyMSG_Remove.PerformClick()
+                   Assert.Equal({"Are you sure you want to remove this message?"}, Boxes.ToArray())
+                   Assert.Equal(1, Cells(Main.mlMyMsg, "status").Length)
+
+                   wgElsewhere.Messages.Delete(Main.mlMyMsg.Selected_ID)
+                   Main.mvMyMsg.btnRead.PerformClick()
+                   Assert.Equal("", Main.mvMyMsg.txtNotes.Text)
+                   Assert.Equal(1, Boxes.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Remove_ArchivesAReceivedMessageAfterYes()
         Ui.Run(Sub()
                    BobHasWrittenToAlice("Remove")

@@ -19,6 +19,27 @@ Public Class WorkgroupTests
     End Sub
 
     <Fact>
+    Public Sub NewWorkgroup_WhereOneIsAlreadyKeepsItsUsersAndMessages()
+        Ui.Run(Sub()
+                   Dim strPath As String = BobHasWrittenToAlice("Twice")
+                   Main.mnuFileNewWorkGroup.PerformClick()
+                   With Forms.frmNewWG
+                       .txtName.Text = "Twice"
+                       .fbdFilePath.SelectedPath = strPath.Substring(0, strPath.Length - "\Twice\Twice.wgd".Length)
+                       .btnBrowse.PerformClick()
+                       Assert.Equal(strPath, .txtFilePath.Text)
+                       .txtUserName.Text = "carol"
+                       .txtPassword.Text = "pw4"
+                       .btnOK.PerformClick()
+                   End With
+
+                   Assert.True(Boxes.Count = 0, String.Join("|", Boxes))
+                   Assert.Equal("Carol", WorkGroup.Messages.First_Name("0000000001"))
+                   Assert.Equal("bob", WorkGroup.Users.Name("0000000002"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NewWorkgroup_ReportsEmptyFieldsAndCreatesNothing()
         Ui.Run(Sub()
                    Dim strBefore As String = WG_Connect.FilePath
