@@ -1,6 +1,11 @@
 Public Class frmAddUser
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        ' The new user's password is chosen here; there is no default one.
+        Dim ic As New cInputChecker
+        ic.Add("Password", txtPassword, cInputItem.TypeOfCheck.tocIsEmpty, "", "")
+        ic.Report()
+        If ic.HasErrors Then Exit Sub
         DialogResult = Windows.Forms.DialogResult.OK
         Dim xType As String = ""
         ' The list holds only Regular and Administrator and cannot be typed into, so xType becomes
@@ -23,7 +28,7 @@ Public Class frmAddUser
 
     Private Sub frmAddUser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call Load_UserType()
-        txtPassword.Text = "1234"
+        txtPassword.Text = ""
     End Sub
 
 #Region "LOAD"

@@ -44,10 +44,17 @@ Public Class frmFeedback
             Catch ex As SmtpException
                 ' Only SmtpException is caught here; Chr(13) breaks the lines.
                 MessageBox.Show(ex.StatusCode.ToString & Chr(13) & Chr(13) & "Make sure this app is not block by" & Chr(13) & "your firewall or antivirus software.", "Message Did NOT Send", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ' The dialog stays open with the feedback, to send again or cancel.
+                frmMain.ProgressEnded()
+                frmMain.AppMode_Enable()
+                Exit Sub
+            Finally
+                omsg.Dispose()
+                smtp.Dispose()
             End Try
 
-            ' Runs after both a successful send and an SMTP failure, so the main window is always
-            ' re-enabled and the dialog closes with OK either way.
+            ' Runs after a successful send: the main window is re-enabled and the dialog closes
+            ' with OK.
             frmMain.AppMode_Enable()
 
 

@@ -88,11 +88,11 @@ Public Class frmMain
     End Sub
     ''' <summary>
     ''' This hides the window and shows the tray icon. The close goes through only when
-    ''' CloseApp was set first, which happens only after the Yes answer in mnuFileExit_Click; the
-    ''' tray icon is then let go before the program ends.
+    ''' CloseApp was set first, which happens only after the Yes answer in mnuFileExit_Click, or
+    ''' when Windows logs off or shuts down; the tray icon is then let go before the program ends.
     ''' </summary>
     Private Sub frmMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If CloseApp Then
+        If CloseApp Or e.CloseReason = CloseReason.WindowsShutDown Then
             e.Cancel = False
             niMain.Dispose()
         Else

@@ -17,8 +17,10 @@ Public Class frmManageMSG
         ' events it triggers.
         Form_Init = False
         Buttons_EnableAll()
-        ' These only set the filters to All, because Form_Init is False. The list is loaded once,
-        ' further down.
+        ' These only set the filters to All, and their buttons with them, because Form_Init is
+        ' False. The list is loaded once, further down.
+        rbAllMessages.Checked = True
+        rbAllUsers.Checked = True
         MessageView_All()
         UserViewAll()
         Cur_UserRole = WorkGroup.Users.Role(Cur_UserID)
@@ -240,10 +242,12 @@ Public Class frmManageMSG
         btnDelete.Enabled = True
     End Sub
     ''' <summary>
-    ''' Only the Archive and Un Archive buttons are set here. Save and Delete keep their state, and
-    ''' "deleted" leaves both archive buttons as they were.
+    ''' A selected record can be saved and deleted. The Archive and Un Archive buttons follow its
+    ''' status, and "deleted" leaves both archive buttons as they were.
     ''' </summary>
     Public Sub Buttons_Process(ByRef bMsg As cMessage)
+        btnSave.Enabled = True
+        btnDelete.Enabled = True
         With bMsg
             Select Case .ArchiveStatus
                 Case "active"

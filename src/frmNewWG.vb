@@ -48,7 +48,7 @@ Public Class frmNewWG
 
     Private Sub frmNewWG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         btnBrowse.Enabled = False
-        txtPassword.Text = "1234"
+        txtPassword.Text = ""
     End Sub
 
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click

@@ -13,8 +13,8 @@ Public Class frmReportBug
         ' A whitespace-only description is rejected: nothing is sent and the dialog stays open.
         If Trim(txtDesc.Text) <> "" Then
 
-            ' The main form stays disabled until AppMode_Enable below, which runs after success or
-            ' an SmtpException.
+            ' The main form stays disabled until AppMode_Enable, which runs after success or an
+            ' SmtpException.
             frmMain.AppMode_Disable()
 
             'display progress bar
@@ -84,9 +84,18 @@ Public Class frmReportBug
                                    & "your firewall or antivirus software." _
                                    , "Message Did NOT Send", _
                                    System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ' The dialog stays open with the description, to send again or cancel.
+                frmMain.ProgressEnded()
+                frmMain.AppMode_Enable()
+                Exit Sub
+            Finally
+                ' Mono's MailMessage.Dispose leaves the attached files open, so they are let go first.
+                mailMsg.Attachments.Dispose()
+                mailMsg.Dispose()
+                SmtpServer.Dispose()
             End Try
 
-            ' Either outcome falls through to here and the dialog returns OK.
+            ' Only a sent report gets here, and the dialog returns OK.
             frmMain.AppMode_Enable()
 
             Me.DialogResult = System.Windows.Forms.DialogResult.OK

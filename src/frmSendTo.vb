@@ -1,6 +1,8 @@
 Public Class frmSendTo
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        ' With no one to send to, the dialog stays open and nothing is sent or deleted.
+        If cbxSendTo.SelectedItem Is Nothing Then Exit Sub
         Me.DialogResult = Windows.Forms.DialogResult.OK
         ' Hidden first because the dialog is TopMost and would sit over the progress banner.
         Me.Hide()

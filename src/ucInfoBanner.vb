@@ -117,9 +117,9 @@ Public Class ucInfoBanner
 
     Public Sub CheckForUpdates()
 
+        CheckForUpdateFiles()
         Show_LoadingPage()
         frmMain.Updates_Timer_Start()
-        CheckForUpdateFiles()
         ' This is called last so the updates browser ends up on top.
         Show_Updates()
 

@@ -35,21 +35,33 @@ Public Class MailTests
     End Sub
 
     <Fact>
-    Public Sub Feedback_WithTheServerDownShowsTheFailureAndGoesOn()
+    Public Sub Mail_WithTheServerDownShowsTheFailureAndKeepsTheText()
         Ui.Run(Sub()
                    NewWorkgroup("MailDown", "alice", "pw1")
+                   For intTick As Integer = 1 To 3
+                       Tick(Main, "tmrProgress_Tick")
+                   Next
                    RunStandIn("stop.sh")
                    Try
                        Main.FeedBackToolStripMenuItem.PerformClick()
                        Forms.frmFeedback.txtFeedback.Text = "Nobody hears this."
                        Forms.frmFeedback.OK_Button.PerformClick()
+                       Main.mnuHelpReportABug.PerformClick()
+                       Forms.frmReportBug.txtDesc.Text = "Nobody reads this."
+                       Forms.frmReportBug.OK_Button.PerformClick()
                    Finally
                        RunStandIn("start.sh")
                    End Try
-                   Assert.Equal(1, Boxes.Count)
-                   Assert.Contains("Make sure this app is not block by", Boxes(0))
+                   Assert.Equal(2, Boxes.Count)
+                   Assert.Contains("Make sure this app is not block by", Boxes(1))
                    Assert.True(Main.mnuUsers.Enabled)
-                   Assert.False(Forms.frmFeedback.Visible)
+                   Assert.True(Main.tmrProgress.Enabled)
+                   Assert.True(Forms.frmFeedback.Visible)
+                   Assert.Equal("Nobody hears this.", Forms.frmFeedback.txtFeedback.Text)
+                   Assert.True(Forms.frmReportBug.Visible)
+                   Assert.Equal("Nobody reads this.", Forms.frmReportBug.txtDesc.Text)
+                   Forms.frmFeedback.Close()
+                   Forms.frmReportBug.Close()
                End Sub)
     End Sub
 
@@ -73,10 +85,8 @@ Public Class MailTests
                    Assert.Contains("Operating System: ", strMail)
                    Assert.Contains("Bugs.wgd", strMail)
                    Assert.Contains("start.wgc", strMail)
-                   ' The form leaves its attachments open until they are collected; the next test
-                   ' writes start.wgc again.
-                   GC.Collect()
-                   GC.WaitForPendingFinalizers()
+                   Using IO.File.Open(WG_Connect.WGC_FilePath.Replace("\", "/"), IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
+                   End Using
                End Sub)
     End Sub
 End Class

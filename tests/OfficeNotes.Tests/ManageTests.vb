@@ -71,9 +71,10 @@ Public Class ManageTests
     End Sub
 
     <Fact>
-    Public Sub Delete_OfAMessageThatAnotherComputerDeletedReloadsTheList()
+    Public Sub Delete_OfAMessageThatAnotherComputerDeletedReloadsAllAndShowsIt()
         Ui.Run(Sub()
                    Dim frmManage As frmManageMSG = OpenManage("DeletedElsewhere")
+                   frmManage.rbActiveMessages.Checked = True
                    SelectMessage(frmManage, "M1")
                    Call New cWorkGroup(WorkGroup.WGD.FilePath).Messages.Delete(frmManage.mlMessages.Selected_ID)
                    Answer = DialogResult.Yes
@@ -81,6 +82,24 @@ Public Class ManageTests
 
                    Assert.Equal({"Are you sure you want to delete this message?"}, Boxes.ToArray())
                    Assert.Equal({"M2", "N1"}, Shown(frmManage))
+                   Assert.True(frmManage.rbAllMessages.Checked)
+                   frmManage.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RegularUser_CanSaveAndDeleteAMessageThatArrivesAfterAnEmptyList()
+        Ui.Run(Sub()
+                   Dim strPath As String = BobHasWrittenToAlice("LaterArrival")
+                   Main.mnuToolsManageMessages.PerformClick()
+                   Dim frmManage As frmManageMSG = Forms.frmManageMSG
+                   Assert.False(frmManage.btnDelete.Enabled)
+                   Call New cWorkGroup(strPath).Messages.Add("Erin", "Caller", "555-0104", "Gadgets", "Fourth", Date.Now.ToString, "0000000001", "0000000002")
+
+                   frmManage.rbActiveMessages.Checked = True
+                   SelectMessage(frmManage, "Erin")
+                   Assert.True(frmManage.btnSave.Enabled)
+                   Assert.True(frmManage.btnDelete.Enabled)
                    frmManage.Close()
                End Sub)
     End Sub

@@ -87,4 +87,26 @@ Public Class SentTests
                    Assert.Equal("Carol", msg.First_Name)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SendTo_WithNoOneToSendToStaysOpenAndSendsNothing()
+        Ui.Run(Sub()
+                   BobHasWrittenToAlice("Nobody")
+                   LoginAs("alice", "pw1")
+                   Main.lstMU_Users.SelectedIndex = Main.lstMU_Users.FindStringExact("bob")
+                   Main.btnMU_DeleteUser.PerformClick()
+                   Forms.frmDeleteUser.OK_Button.PerformClick()
+                   Main.tcMain.SelectedTab = Main.tpMyMessages
+                   Main.mvMyMsg.btnRead.PerformClick()
+
+                   Main.btnMyMSG_SendTo.PerformClick()
+                   Assert.Equal(0, Forms.frmSendTo.cbxSendTo.Items.Count)
+                   Forms.frmSendTo.OK_Button.PerformClick()
+
+                   Assert.True(Forms.frmSendTo.Visible)
+                   Assert.True(Boxes.Count = 0, String.Join("|", Boxes))
+                   Assert.Equal(1, WorkGroup.Messages.WGD.Count)
+                   Forms.frmSendTo.Cancel_Button.PerformClick()
+               End Sub)
+    End Sub
 End Class

@@ -38,6 +38,14 @@ Public Class UserTests
                    Assert.Equal("1", WorkGroup.Users.Status("0000000003"))
                    Assert.Equal(3, WorkGroup.Computers.WGD.Count)
                    Assert.Equal("0000000003", WorkGroup.Users.Computer_ID("0000000003"))
+
+                   Main.mnuUsersAdd.PerformClick()
+                   Forms.frmAddUser.txtUserName.Text = "dan"
+                   Forms.frmAddUser.btnOK.PerformClick()
+                   Assert.Equal({"The 'Password' Text Box field can not be empty." & vbCr}, Boxes.ToArray())
+                   Assert.True(Forms.frmAddUser.Visible)
+                   Assert.Equal(3, WorkGroup.Users.WGD.Count)
+                   Forms.frmAddUser.Close()
                End Sub)
     End Sub
 

@@ -46,7 +46,6 @@ Public Class WorkgroupTests
                    Main.mnuFileNewWorkGroup.PerformClick()
                    With Forms.frmNewWG
                        .txtName.Text = "Empty"
-                       .txtPassword.Text = ""
                        .btnOK.PerformClick()
                        Assert.True(.Visible)
                        .Close()
