@@ -89,7 +89,7 @@ Public Class frmReportBug
                 frmMain.AppMode_Enable()
                 Exit Sub
             Finally
-                ' Mono's MailMessage.Dispose leaves the attached files open, so they are let go first.
+                ' Mono's MailMessage.Dispose keeps the attached files open, so they go first.
                 mailMsg.Attachments.Dispose()
                 mailMsg.Dispose()
                 SmtpServer.Dispose()
