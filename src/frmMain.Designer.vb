@@ -46,7 +46,7 @@ Partial Class frmMain
         Me.mnuHelpReportABug = New System.Windows.Forms.ToolStripMenuItem
         Me.FeedBackToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHelpSept2 = New System.Windows.Forms.ToolStripSeparator
-        Me.mnuHelpSept3 = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHelpUpdateNow = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripSeparator
         Me.mnuHelpAbout = New System.Windows.Forms.ToolStripMenuItem
         Me.statMain = New System.Windows.Forms.StatusStrip
@@ -264,7 +264,7 @@ Partial Class frmMain
         '
         'mnuHelp
         '
-        Me.mnuHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHelpContents, Me.mnuHelpSept1, Me.mnuHelpReportABug, Me.FeedBackToolStripMenuItem, Me.mnuHelpSept2, Me.mnuHelpSept3, Me.ToolStripMenuItem2, Me.mnuHelpAbout})
+        Me.mnuHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHelpContents, Me.mnuHelpSept1, Me.mnuHelpReportABug, Me.FeedBackToolStripMenuItem, Me.mnuHelpSept2, Me.mnuHelpUpdateNow, Me.ToolStripMenuItem2, Me.mnuHelpAbout})
         Me.mnuHelp.Name = "mnuHelp"
         Me.mnuHelp.Size = New System.Drawing.Size(40, 20)
         Me.mnuHelp.Text = "Help"
@@ -297,11 +297,11 @@ Partial Class frmMain
         Me.mnuHelpSept2.Name = "mnuHelpSept2"
         Me.mnuHelpSept2.Size = New System.Drawing.Size(173, 6)
         '
-        'mnuHelpSept3
+        'mnuHelpUpdateNow
         '
-        Me.mnuHelpSept3.Name = "mnuHelpSept3"
-        Me.mnuHelpSept3.Size = New System.Drawing.Size(176, 22)
-        Me.mnuHelpSept3.Text = "Check For Updates"
+        Me.mnuHelpUpdateNow.Name = "mnuHelpUpdateNow"
+        Me.mnuHelpUpdateNow.Size = New System.Drawing.Size(176, 22)
+        Me.mnuHelpUpdateNow.Text = "Check For Updates"
         '
         'ToolStripMenuItem2
         '
@@ -1061,7 +1061,7 @@ Partial Class frmMain
     Friend WithEvents niMain As System.Windows.Forms.NotifyIcon
     Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelpSept1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents mnuHelpSept3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpUpdateNow As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tmrInitApp As System.Windows.Forms.Timer
     Friend WithEvents mnuToolsOptions As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tmrStartUp As System.Windows.Forms.Timer

@@ -686,7 +686,7 @@ Public Class frmMain
         frmJoinWG.Show()
     End Sub
 
-    Private Sub mnuHelpUpdateNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpSept3.Click
+    Private Sub mnuHelpUpdateNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpUpdateNow.Click
         Call ibInfoBanner.CheckForUpdates()
     End Sub
 

@@ -83,7 +83,7 @@ Public Class ScreenTests
         Ui.Run(Sub()
                    Dim strData As String = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData
                    IO.File.Delete(strData & "/updates_checking.html")
-                   Main.mnuHelpSept3.PerformClick()
+                   Main.mnuHelpUpdateNow.PerformClick()
 
                    Assert.True(IO.File.Exists(strData & "/updates_checking.html"))
                    Assert.True(IO.File.Exists(strData & "/loading.gif"))
