@@ -147,7 +147,7 @@ Public Class cDataConnection
     End Function
 
     Public Sub Set_CellData_By_ID(ByVal strID As String, ByVal strFieldName As String, ByVal strValue As String, Optional ByVal strSQL2 As String = "")
-        Dim strSQL As Object = "SELECT * FROM " & TableName & " WHERE id = ?"
+        Dim strSQL As String = "SELECT * FROM " & TableName & " WHERE id = ?"
 
         With Me
             Try
@@ -182,7 +182,7 @@ Public Class cDataConnection
     End Sub
 
     Public Function IsEmpty() As Boolean
-        Dim blnResult As Object
+        Dim blnResult As Boolean
         Dim strSQL As String = "SELECT * FROM " & TableName
 
         DA = New OleDbDataAdapter(strSQL, ConnStr)
@@ -200,7 +200,6 @@ Public Class cDataConnection
 
     Public Sub Delete(ByVal strID As String)
         Dim oCB As OleDbCommandBuilder
-        Dim strCount As String
         Dim strSQL As String = "SELECT * FROM " & TableName & ""
 
         DS.Clear()
@@ -211,8 +210,6 @@ Public Class cDataConnection
         Catch oleEx As OleDbException
             MessageBox.Show("Error loading record # " & strID & " of " & TableName & ": " & oleEx.Message)
         End Try
-
-        strCount = DS.Tables(TableName).Rows.Count
 
         If DS.Tables(TableName).Rows.Count > 1 Then
 
@@ -330,8 +327,8 @@ Public Class cDataConnection
     End Sub
 
     Public Function Count() As Integer
-        Dim strSQL As Object = "SELECT id" & " FROM " & TableName
-        Dim intReturn As Object = 0
+        Dim strSQL As String = "SELECT id" & " FROM " & TableName
+        Dim intReturn As Integer = 0
 
         With Me
             .DS.Clear()

@@ -69,10 +69,10 @@ Public Class cMessages
     ''' error if the query fails.
     ''' </summary>
     Public Function SentCount() As Integer
-        Dim strLoad As Object
-        Dim strRV As Object
+        Dim strLoad As String
+        Dim intRV As Integer
         strLoad = "SELECT id, sender_id FROM " & Me.WGD.TableName & " WHERE sender_id = ?"
-        strRV = 0
+        intRV = 0
         With Me.WGD
             .DS.Clear()
             Try
@@ -81,12 +81,12 @@ Public Class cMessages
                 ' the "@" name does not.
                 .DA.SelectCommand.Parameters.AddWithValue("@sender_id", If(Cur_UserID, ""))
                 .DA.Fill(.DS, .TableName)
-                strRV = .DS.Tables(.TableName).Rows.Count
+                intRV = .DS.Tables(.TableName).Rows.Count
             Catch ex As OleDb.OleDbException
                 MessageBox.Show("Error loading SQL ROW [" & strLoad & "]" & ex.Message)
             End Try
         End With
-        Return CInt(strRV)
+        Return intRV
     End Function
     Public Property Company(ByVal strID As String) As String
         Get
@@ -303,12 +303,12 @@ Public Class cMessages
     ''' status keep their stored values.
     ''' </summary>
     Public Sub Set_Record(ByVal strID As String, ByVal xMSG As cMessage)
-        Dim objLoad As Object
-        objLoad = "SELECT * FROM " & Me.WGD.TableName & " WHERE id = ?"
+        Dim strLoad As String
+        strLoad = "SELECT * FROM " & Me.WGD.TableName & " WHERE id = ?"
         With Me.WGD
             Try
                 .DS.Clear()
-                .DA = New OleDb.OleDbDataAdapter(objLoad, .ConnStr)
+                .DA = New OleDb.OleDbDataAdapter(strLoad, .ConnStr)
                 .DA.SelectCommand.Parameters.AddWithValue("@id", If(strID, ""))
                 .DA.Fill(.DS, .TableName)
                 .DR = .DS.Tables(.TableName).Rows(0)

@@ -144,7 +144,7 @@ Public Class cUsers
     End Function
 
     Public Function Get_UserID(ByVal strUserName As String, ByVal strPassword As String) As String
-        Dim strSQL As Object = "SELECT * FROM " & WGD.TableName & " WHERE name = ? AND pw = ?"
+        Dim strSQL As String = "SELECT * FROM " & WGD.TableName & " WHERE name = ? AND pw = ?"
         Dim strUSR_ID As String = ""
 
         With WGD

@@ -30,7 +30,7 @@ Public Class frmManageMSG
         cbxUsers.Text = Cur_UserName
 
         ' Role "1" keeps the All recipients view. Any other role is locked to its own messages.
-        If Cur_UserRole = CStr(1) Then
+        If Cur_UserRole = "1" Then
         Else
             rbAllUsers.Enabled = False
             rbSelectedUser.Enabled = True

@@ -94,7 +94,7 @@ Public Class frmSendTo
             oleDA_User = New OleDb.OleDbDataAdapter(sSQL, WorkGroup.WGD.ConnStr)
             ' OleDb fills ? placeholders by position, not name, so this value drives the filter
             ' that leaves the current user out.
-            oleDA_User.SelectCommand.Parameters.AddWithValue("@id", CStr(Cur_UserID))
+            oleDA_User.SelectCommand.Parameters.AddWithValue("@id", Cur_UserID)
 
             '-load users
             oleDA_User.Fill(oleTB_User)

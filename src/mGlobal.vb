@@ -202,7 +202,7 @@ Public Module mGlobal
     End Function
 
     Public Function Get_DirectoryOfFile(ByVal strFilePath As String) As String
-        Dim intLoc As String
+        Dim intLoc As Integer
         Dim strDir As String = ""
         If strFilePath <> "" Then
             intLoc = InStrRev(strFilePath, "/") 'For web path

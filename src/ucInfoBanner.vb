@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 
 Public Class ucInfoBanner
 
-    Private mWidth As String
-    Private mHeight As String
+    Private mWidth As Integer
+    Private mHeight As Integer
     Private mProgressName As String
     Private mStepName As String
     Private mWelcomeBannerPath As String
@@ -29,8 +29,8 @@ Public Class ucInfoBanner
         'Add any initialization here
         mWidth = 468
         mHeight = 60
-        Me.Width = CInt(mWidth)
-        Me.Height = CInt(mHeight)
+        Me.Width = mWidth
+        Me.Height = mHeight
         ' All three views fill the control and overlap, so whichever was last brought to front is
         ' the one shown.
         wbADs.Dock = DockStyle.Fill

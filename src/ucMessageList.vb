@@ -284,8 +284,7 @@ Partial Public Class ucMessageList
                     Else
                         dgvMain.Rows(intRowCount).Cells("read").Value = mCNT_Read_Yes
                     End If
-                    Dim dte_date_sent As Object = dr("date_sent").ToString
-                    dgvMain.Rows(intRowCount).Cells("date_sent").Value = mDateTime.Extract_Date(dte_date_sent).ToString
+                    dgvMain.Rows(intRowCount).Cells("date_sent").Value = mDateTime.Extract_Date(dr("date_sent").ToString)
                     dgvMain.Rows(intRowCount).Cells("time_sent").Value = mDateTime.Extract_Time(dr("date_sent").ToString)
 
                     Dim str_Sent_To_ID As String = dr("receiver_id")
@@ -518,7 +517,7 @@ Partial Public Class ucMessageList
                 intNumRecordLeftOver = mResultsPerPage
             End If
             'Taking all available records in a single table, result in most recent date first 
-            strSQL = "SELECT * FROM (SELECT TOP " & CType(intNumRecordLeftOver, String) & " * FROM (SELECT TOP " & CType(intNumRecordLeftOver, String) & " * FROM messages " & strSQL_Filter & "ORDER BY date_sent DESC) AS tbl1 ORDER BY date_sent ASC) AS tbl2 ORDER by date_sent DESC"
+            strSQL = "SELECT * FROM (SELECT TOP " & intNumRecordLeftOver & " * FROM (SELECT TOP " & intNumRecordLeftOver & " * FROM messages " & strSQL_Filter & "ORDER BY date_sent DESC) AS tbl1 ORDER BY date_sent ASC) AS tbl2 ORDER by date_sent DESC"
             blnExitFunction = True
         End If
 
@@ -528,7 +527,7 @@ Partial Public Class ucMessageList
             intPageSize = mResultsPerPage
             'Taking all available records up to the page size of the current page , with record counter set to top, and in ascending order (last record first) 
             'Filtering the last inverted 0 to pagesize records, in ascending order (last record first), 
-            strSQL = "SELECT * FROM (SELECT TOP " & CType(intPageSize, String) & " * FROM (SELECT TOP " & CType(intStartRecord, String) & " * FROM messages " & strSQL_Filter & "ORDER BY date_sent DESC) AS tbl1 ORDER BY date_sent ASC) AS tbl2 ORDER by date_sent DESC"
+            strSQL = "SELECT * FROM (SELECT TOP " & intPageSize & " * FROM (SELECT TOP " & intStartRecord & " * FROM messages " & strSQL_Filter & "ORDER BY date_sent DESC) AS tbl1 ORDER BY date_sent ASC) AS tbl2 ORDER by date_sent DESC"
             blnExitFunction = True
         End If
 
@@ -545,7 +544,7 @@ Partial Public Class ucMessageList
                 intPageSize = mResultsPerPage
             End If
 
-            strSQL = "SELECT * FROM (SELECT TOP " & CType(intPageSize, String) & " * FROM (SELECT TOP " & CType(intStartRecord, String) & " * FROM messages " & strSQL_Filter & "ORDER BY date_sent DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER by date_sent DESC"
+            strSQL = "SELECT * FROM (SELECT TOP " & intPageSize & " * FROM (SELECT TOP " & intStartRecord & " * FROM messages " & strSQL_Filter & "ORDER BY date_sent DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER by date_sent DESC"
             blnExitFunction = True
         End If
         Return strSQL
@@ -570,7 +569,7 @@ Partial Public Class ucMessageList
                 intNumRecordLeftOver = mResultsPerPage
             End If
             'Taking all available records in a single table, result in most recent date first 
-            strSQL = "SELECT * FROM (SELECT TOP " & CType(intNumRecordLeftOver, String) & " * FROM (SELECT TOP " & CType(intNumRecordLeftOver, String) & " * FROM messages WHERE receiver_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "' ORDER BY id DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER BY id DESC"
+            strSQL = "SELECT * FROM (SELECT TOP " & intNumRecordLeftOver & " * FROM (SELECT TOP " & intNumRecordLeftOver & " * FROM messages WHERE receiver_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "' ORDER BY id DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER BY id DESC"
             blnExitFunction = True
         End If
 
@@ -580,7 +579,7 @@ Partial Public Class ucMessageList
             intPageSize = mResultsPerPage
             'Taking all available records up to the page size of the current page , with record counter set to top, and in ascending order (last record first) 
             'Filtering the last inverted 0 to pagesize records, in ascending order (last record first), 
-            strSQL = "SELECT * FROM (SELECT TOP " & CType(intPageSize, String) & " * FROM (SELECT TOP " & CType(intStartRecord, String) & " * FROM messages WHERE receiver_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "' ORDER BY id DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER BY id DESC"
+            strSQL = "SELECT * FROM (SELECT TOP " & intPageSize & " * FROM (SELECT TOP " & intStartRecord & " * FROM messages WHERE receiver_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "' ORDER BY id DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER BY id DESC"
             blnExitFunction = True
         End If
 
@@ -603,7 +602,7 @@ Partial Public Class ucMessageList
                 intPageSize = intRemainder
             End If
 
-            strSQL = "SELECT * FROM (SELECT TOP " & CType(intPageSize, String) & " * FROM (SELECT TOP " & CType(intStartRecord, String) & " * FROM messages WHERE receiver_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "' ORDER BY id DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER BY id DESC"
+            strSQL = "SELECT * FROM (SELECT TOP " & intPageSize & " * FROM (SELECT TOP " & intStartRecord & " * FROM messages WHERE receiver_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "' ORDER BY id DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER BY id DESC"
             blnExitFunction = True
         End If
         Return strSQL
@@ -628,7 +627,7 @@ Partial Public Class ucMessageList
                 intNumRecordLeftOver = mResultsPerPage
             End If
             'Taking all available records in a single table, result in most recent date first 
-            strSQL = "SELECT * FROM (SELECT TOP " & CType(intNumRecordLeftOver, String) & " * FROM (SELECT TOP " & CType(intNumRecordLeftOver, String) & " * FROM messages WHERE sender_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "' ORDER BY id DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER BY id DESC"
+            strSQL = "SELECT * FROM (SELECT TOP " & intNumRecordLeftOver & " * FROM (SELECT TOP " & intNumRecordLeftOver & " * FROM messages WHERE sender_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "' ORDER BY id DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER BY id DESC"
             blnExitFunction = True
         End If
         If (mCurPage <> 1) And (mCurPage <> mNumOfPages) And (Not blnExitFunction) Then
@@ -637,7 +636,7 @@ Partial Public Class ucMessageList
             intPageSize = mResultsPerPage
             'Taking all available records up to the page size of the current page , with record counter set to top, and in ascending order (last record first) 
             'Filtering the last inverted 0 to pagesize records, in ascending order (last record first), 
-            strSQL = "SELECT * FROM (SELECT TOP " & CType(intPageSize, String) & " * FROM (SELECT TOP " & CType(intStartRecord, String) & " * FROM messages WHERE sender_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "' ORDER BY id DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER BY id DESC"
+            strSQL = "SELECT * FROM (SELECT TOP " & intPageSize & " * FROM (SELECT TOP " & intStartRecord & " * FROM messages WHERE sender_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "' ORDER BY id DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER BY id DESC"
             blnExitFunction = True
         End If
         If (mCurPage = mNumOfPages) And (Not blnExitFunction) Then
@@ -659,7 +658,7 @@ Partial Public Class ucMessageList
                 intPageSize = intRemainder
             End If
 
-            strSQL = "SELECT * FROM (SELECT TOP " & CType(intPageSize, String) & " * FROM (SELECT TOP " & CType(intStartRecord, String) & " * FROM messages WHERE sender_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "' ORDER BY id DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER BY id DESC"
+            strSQL = "SELECT * FROM (SELECT TOP " & intPageSize & " * FROM (SELECT TOP " & intStartRecord & " * FROM messages WHERE sender_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "' ORDER BY id DESC) AS tbl1 ORDER BY id ASC) AS tbl2 ORDER BY id DESC"
             blnExitFunction = True
         End If
         Return strSQL
