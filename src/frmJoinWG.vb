@@ -2,10 +2,6 @@ Public Class frmJoinWG
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim ic As Office_Notes.cInputChecker
-        Dim docpath As String
-        Dim iniPath As String
-        Dim iniFile As String
-        Dim UserID As String
 
         ic = New Office_Notes.cInputChecker
 
@@ -24,12 +20,9 @@ Public Class frmJoinWG
 
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             With WorkGroup
-                UserID = mUsers.Add_User(txtUserName.Text, txtPassword.Text, "")
-                docpath = ""
-                iniPath = ""
-                iniFile = ""
+                mUsers.Add_User(txtUserName.Text, txtPassword.Text, "")
 
-                WG_Connect.CreateFile(docpath, iniPath, iniFile, txtUserName.Text, txtPassword.Text, txtFilePath.Text)
+                WG_Connect.CreateFile("", "", "", txtUserName.Text, txtPassword.Text, txtFilePath.Text)
 
             End With
 

@@ -27,11 +27,7 @@ Public Class frmNewWG
                 .Info.Workgroup_Name = Me.txtName.Text
                 .Info.Admin_ID = WGAdminID
 
-                'BUILD USER TABLE
-                Dim CategoryName As String = ""
-                Dim UserDesc As String = ""
-                Dim Email As String = ""
-                WG_Connect.CreateFile(CategoryName, UserDesc, Email, Me.txtUserName.Text, Me.txtPassword.Text, Me.txtFilePath.Text)
+                WG_Connect.CreateFile("", "", "", Me.txtUserName.Text, Me.txtPassword.Text, Me.txtFilePath.Text)
                 Alerts = New cAlertsManager(Me.txtFilePath.Text)
                 Alerts.SaveStructure()
             End With

@@ -15,10 +15,10 @@ Module mMessages
         End With
 
 
-        Dim intIndex As String
+        Dim strIndex As String
 
         frmMain.ibInfoBanner.Step2("Updating Database")
-        intIndex = MsgBackup.Add(msgItem, True).Index
+        strIndex = MsgBackup.Add(msgItem, True).Index
         MsgBackup.Save()
 
         If WorkGroup.IsConnected = True Then
@@ -30,7 +30,7 @@ Module mMessages
 
                 'Remove from Backup
                 frmMain.ibInfoBanner.Step3("Refreshing Database")
-                MsgBackup.Remove(intIndex, True)
+                MsgBackup.Remove(strIndex, True)
 
                 MsgBackup.Save()
 
@@ -45,9 +45,6 @@ Module mMessages
 
     Public Function Check_NewMessages() As Boolean
         Dim bHasMsg As Boolean = Alerts.New_MSG(Cur_UserID)
-        Dim iCount As Integer
-
-        iCount = TD_MSG_Alerts.CountPos
       
         If TD_MSG_Alerts.CountPos <= 0 Then
             'No New Alerts - Show Alerts
