@@ -80,7 +80,7 @@ Public Class cMessageBackup
                 .NewLineOnAttributes = True
                 .OmitXmlDeclaration = True
             End With
-            Using strXMLWriter As XmlWriter = Xmlwriter.Create(strFilePath, strxmlwritersettings)
+            Using strXMLWriter As XmlWriter = XmlWriter.Create(strFilePath, strXMLWriterSettings)
                 Dim objMB As cMessageBackupItem
                 With strXMLWriter
                     .WriteStartElement("mbk_file")

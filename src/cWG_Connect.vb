@@ -106,14 +106,14 @@ Public Class cWG_Connect
             .OmitXmlDeclaration = True
         End With
 
-        Using strXMLWriter As XmlWriter = xmlwriter.Create(strfilepath, strxmlwritersettings)
+        Using strXMLWriter As XmlWriter = XmlWriter.Create(strFilePath, strXMLWriterSettings)
             With strXMLWriter
                 .WriteStartElement("wgc_file")
-                .WriteElementString("computer_name", me.ComputerName)
-                .WriteElementString("lan_ip", me.LAN_IP)
-                .WriteElementString("web_ip", me.Web_IP)
-                .WriteElementString("user_name", me.User_Name)
-                .WriteElementString("user_password", me.User_Password)
+                .WriteElementString("computer_name", Me.ComputerName)
+                .WriteElementString("lan_ip", Me.LAN_IP)
+                .WriteElementString("web_ip", Me.Web_IP)
+                .WriteElementString("user_name", Me.User_Name)
+                .WriteElementString("user_password", Me.User_Password)
                 .WriteElementString("file_path", Me.FilePath)
                 .WriteEndElement()
             End With

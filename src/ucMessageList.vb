@@ -50,7 +50,7 @@ Partial Public Class ucMessageList
         strSQL = "SELECT * FROM messages WHERE receiver_id = '" & Cur_UserID & "' ORDER BY id DESC"
         DS.Clear()
         Try
-            DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.wgd.ConnStr)
+            DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.WGD.ConnStr)
             DA.Fill(DS, t)
         Catch oException As OleDb.OleDbException
             MessageBox.Show("Error loading " & t & " data: " & oException.Message)
@@ -76,7 +76,7 @@ Partial Public Class ucMessageList
         strSQL = "SELECT * FROM messages WHERE sender_id = '" & Cur_UserID & "' ORDER BY id DESC"
         DS.Clear()
         Try
-            DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.wgd.ConnStr)
+            DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.WGD.ConnStr)
             '12/03/2010
             DA.Fill(DS, t)
         Catch oException As OleDb.OleDbException
@@ -204,7 +204,7 @@ Partial Public Class ucMessageList
             End If
             DS.Clear()
             Try
-                DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.wgd.ConnStr)
+                DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.WGD.ConnStr)
                 '12/03/2010
                 DA.Fill(DS, t)
             Catch oException As OleDb.OleDbException
@@ -269,7 +269,7 @@ Partial Public Class ucMessageList
             End If
             DS.Clear()
             Try
-                DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.wgd.ConnStr)
+                DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.WGD.ConnStr)
                 DA.Fill(DS, t)
             Catch oException As OleDb.OleDbException
                 MessageBox.Show("Error loading " & t & " data: " & oException.Message)
@@ -312,7 +312,7 @@ Partial Public Class ucMessageList
             End If
             DS.Clear()
             Try
-                DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.wgd.ConnStr)
+                DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.WGD.ConnStr)
                 DA.Fill(DS, t)
             Catch oException As OleDb.OleDbException
                 MessageBox.Show("Error loading " & t & " data: " & oException.Message)
@@ -365,7 +365,7 @@ Partial Public Class ucMessageList
     End Sub
     Public Sub SelectRecord(ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         Dim intRowIndex As Integer = e.RowIndex
-        If (WorkGroup.wgd.IsConnected AndAlso (dgvMain.Rows.Count > 0)) Then
+        If (WorkGroup.WGD.IsConnected AndAlso (dgvMain.Rows.Count > 0)) Then
             If (intRowIndex < 0) Then
                 intRowIndex = 0
             End If
@@ -379,7 +379,7 @@ Partial Public Class ucMessageList
         End If
     End Sub
     Public Sub SelectRecord(ByVal i As Integer, Optional ByVal blnDisplayRecord As Boolean = False)
-        If (WorkGroup.wgd.IsConnected AndAlso (dgvMain.Rows.Count > 0)) Then
+        If (WorkGroup.WGD.IsConnected AndAlso (dgvMain.Rows.Count > 0)) Then
             Dim args As System.EventArgs = New System.EventArgs
             dgvMain.Rows(i).Selected = True
             Selected_ID = dgvMain.Rows(i).Cells("id").Value.ToString()
@@ -432,7 +432,7 @@ Partial Public Class ucMessageList
                     Case eML_View.ML_MyMsg
                         mNumOfResults = MyMSG_Count()
                     Case eML_View.ML_ManageMsg
-                        mNumOfResults = WorkGroup.Messages.wgd.Count
+                        mNumOfResults = WorkGroup.Messages.WGD.Count
                 End Select
                 mNumOfPages = Convert.ToInt32(Math.Ceiling(mNumOfResults / mResultsPerPage))
             End If
@@ -447,7 +447,7 @@ Partial Public Class ucMessageList
         strSQL = "SELECT * FROM messages WHERE sender_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "'"
         DS.Clear()
         Try
-            DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.wgd.ConnStr)
+            DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.WGD.ConnStr)
             '12/03/2010
             DA.Fill(DS, t)
         Catch oException As OleDb.OleDbException
@@ -468,7 +468,7 @@ Partial Public Class ucMessageList
         strSQL = "SELECT * FROM messages WHERE receiver_id = '" & Cur_UserID & "' AND archive_status = '" & WorkGroup.Messages.AS_Active & "'"
         DS.Clear()
         Try
-            DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.wgd.ConnStr)
+            DA = New OleDb.OleDbDataAdapter(strSQL, WorkGroup.WGD.ConnStr)
             '12/03/2010
             DA.Fill(DS, t)
         Catch oException As OleDb.OleDbException
