@@ -74,7 +74,6 @@ Module mAlerts
    ''' </summary>
    ''' --------------------------------------------------------------------------------------------------------------------
 #Region " SetAlertsPosition Top Left... "
-   ''' No async.
    Public Sub SetAlert_TL()
 
       With My.Settings
@@ -98,7 +97,6 @@ Module mAlerts
 #End Region
 
 #Region " SetAlertsPosition Top Center... "
-   ''' No async.
    Public Sub SetAlert_TC()
 
       With My.Settings
@@ -122,7 +120,6 @@ Module mAlerts
 #End Region
 
 #Region " SetAlertsPosition Top Right... "
-   ''' No async.
    Public Sub SetAlert_TR()
 
       With My.Settings
@@ -146,7 +143,6 @@ Module mAlerts
 #End Region
 
 #Region " SetAlertsPosition Middle Left... "
-   ''' No async.
    Public Sub SetAlert_ML()
 
       With My.Settings
@@ -168,7 +164,6 @@ Module mAlerts
 #End Region
 
 #Region " SetAlertsPosition Middle Center... "
-   ''' No async.
    Public Sub SetAlert_MC()
 
       With My.Settings
@@ -190,7 +185,6 @@ Module mAlerts
 #End Region
 
 #Region " SetAlertsPosition Middle Right... "
-   ''' No async.
    Public Sub SetAlert_MR()
 
       With My.Settings
@@ -212,7 +206,6 @@ Module mAlerts
 #End Region
 
 #Region " SetAlertsPosition Bottom Left... "
-   ''' No async.
    Public Sub SetAlert_BL()
 
       With My.Settings
@@ -236,7 +229,6 @@ Module mAlerts
 #End Region
 
 #Region " SetAlertsPosition Bottom Center... "
-   ''' No async.
    Public Sub SetAlert_BC()
 
       With My.Settings
@@ -257,7 +249,6 @@ Module mAlerts
 #End Region
 
 #Region " SetAlertsPosition Bottom Right... "
-   ''' No async.
    Public Sub SetAlert_BR()
 
       With My.Settings
