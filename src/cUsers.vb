@@ -102,11 +102,11 @@ Public Class cUsers
             Try
                 strID = mWGD.Generate_ID()
                 .DR.Item("id") = strID
-                .DR.Item("name") = strName
-                .DR.Item("pw") = strPW
-                .DR.Item("status") = "1"
+                .DR.Item(DF_Name) = strName
+                .DR.Item(DF_PW) = strPW
+                .DR.Item(DF_Status) = "1"
                 If strRole <> "" Then
-                    .DR.Item("role") = strRole
+                    .DR.Item(DF_Role) = strRole
                 End If
             Catch ex As Exception
                 MessageBox.Show("Error Occurred: " & ex.Message)

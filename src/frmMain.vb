@@ -43,7 +43,7 @@ Public Class frmMain
             App_NoUser_Mode()
             AdShown = False
             Call InitAlertsSettings()
-            If My.Settings.alerts_popup_location = 0 Then SetAlert_BR()
+            If My.Settings.alerts_popup_location = eAlignments.NotSet Then SetAlert_BR()
             Call pnlTM_Saved.Hide()
             statPanel1.Text = ""
             'startup timer settings
