@@ -84,7 +84,7 @@ Partial Class frmMain
         Me.lblSM_Notes = New System.Windows.Forms.Label
         Me.lblSM_Phone = New System.Windows.Forms.Label
         Me.lblSM_FirstName = New System.Windows.Forms.Label
-        Me.lslSM_Company = New System.Windows.Forms.Label
+        Me.lblSM_Company = New System.Windows.Forms.Label
         Me.lblSM_LastName = New System.Windows.Forms.Label
         Me.dbPager_SentMSG = New Office_Notes.ucDBPager
         Me.mlSentMsg = New Office_Notes.ucMessageList
@@ -523,7 +523,7 @@ Partial Class frmMain
         Me.tpSentMessages.Controls.Add(Me.lblSM_Notes)
         Me.tpSentMessages.Controls.Add(Me.lblSM_Phone)
         Me.tpSentMessages.Controls.Add(Me.lblSM_FirstName)
-        Me.tpSentMessages.Controls.Add(Me.lslSM_Company)
+        Me.tpSentMessages.Controls.Add(Me.lblSM_Company)
         Me.tpSentMessages.Controls.Add(Me.lblSM_LastName)
         Me.tpSentMessages.Controls.Add(Me.dbPager_SentMSG)
         Me.tpSentMessages.Controls.Add(Me.mlSentMsg)
@@ -626,14 +626,14 @@ Partial Class frmMain
         Me.lblSM_FirstName.TabIndex = 18
         Me.lblSM_FirstName.Text = "First Name"
         '
-        'lslSM_Company
+        'lblSM_Company
         '
-        Me.lslSM_Company.AutoSize = True
-        Me.lslSM_Company.Location = New System.Drawing.Point(253, 168)
-        Me.lslSM_Company.Name = "lslSM_Company"
-        Me.lslSM_Company.Size = New System.Drawing.Size(51, 13)
-        Me.lslSM_Company.TabIndex = 15
-        Me.lslSM_Company.Text = "Company"
+        Me.lblSM_Company.AutoSize = True
+        Me.lblSM_Company.Location = New System.Drawing.Point(253, 168)
+        Me.lblSM_Company.Name = "lblSM_Company"
+        Me.lblSM_Company.Size = New System.Drawing.Size(51, 13)
+        Me.lblSM_Company.TabIndex = 15
+        Me.lblSM_Company.Text = "Company"
         '
         'lblSM_LastName
         '
@@ -1090,7 +1090,7 @@ Partial Class frmMain
     Friend WithEvents lblSM_Notes As System.Windows.Forms.Label
     Friend WithEvents lblSM_Phone As System.Windows.Forms.Label
     Friend WithEvents lblSM_FirstName As System.Windows.Forms.Label
-    Friend WithEvents lslSM_Company As System.Windows.Forms.Label
+    Friend WithEvents lblSM_Company As System.Windows.Forms.Label
     Friend WithEvents lblSM_LastName As System.Windows.Forms.Label
     Friend WithEvents mlSentMsg As Office_Notes.ucMessageList
     Friend WithEvents tpMyMessages As System.Windows.Forms.TabPage

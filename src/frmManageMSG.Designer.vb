@@ -29,7 +29,7 @@ Partial Class frmManageMSG
         Me.lblPhone = New System.Windows.Forms.Label()
         Me.lblFirstName = New System.Windows.Forms.Label()
         Me.txtCompany = New System.Windows.Forms.TextBox()
-        Me.lslCompany = New System.Windows.Forms.Label()
+        Me.lblCompany = New System.Windows.Forms.Label()
         Me.lblLastName = New System.Windows.Forms.Label()
         Me.txtLastName = New System.Windows.Forms.TextBox()
         Me.txtNotes = New System.Windows.Forms.TextBox()
@@ -142,14 +142,14 @@ Partial Class frmManageMSG
         Me.txtCompany.Size = New System.Drawing.Size(150, 20)
         Me.txtCompany.TabIndex = 25
         '
-        'lslCompany
+        'lblCompany
         '
-        Me.lslCompany.AutoSize = True
-        Me.lslCompany.Location = New System.Drawing.Point(13, 318)
-        Me.lslCompany.Name = "lslCompany"
-        Me.lslCompany.Size = New System.Drawing.Size(51, 13)
-        Me.lslCompany.TabIndex = 26
-        Me.lslCompany.Text = "Company"
+        Me.lblCompany.AutoSize = True
+        Me.lblCompany.Location = New System.Drawing.Point(13, 318)
+        Me.lblCompany.Name = "lblCompany"
+        Me.lblCompany.Size = New System.Drawing.Size(51, 13)
+        Me.lblCompany.TabIndex = 26
+        Me.lblCompany.Text = "Company"
         '
         'lblLastName
         '
@@ -315,7 +315,7 @@ Partial Class frmManageMSG
         Me.Controls.Add(Me.lblPhone)
         Me.Controls.Add(Me.lblFirstName)
         Me.Controls.Add(Me.txtCompany)
-        Me.Controls.Add(Me.lslCompany)
+        Me.Controls.Add(Me.lblCompany)
         Me.Controls.Add(Me.lblLastName)
         Me.Controls.Add(Me.txtLastName)
         Me.Controls.Add(Me.gbxMessageView)
@@ -343,7 +343,7 @@ Partial Class frmManageMSG
     Friend WithEvents lblPhone As System.Windows.Forms.Label
     Friend WithEvents lblFirstName As System.Windows.Forms.Label
     Friend WithEvents txtCompany As System.Windows.Forms.TextBox
-    Friend WithEvents lslCompany As System.Windows.Forms.Label
+    Friend WithEvents lblCompany As System.Windows.Forms.Label
     Friend WithEvents lblLastName As System.Windows.Forms.Label
     Friend WithEvents txtLastName As System.Windows.Forms.TextBox
     Friend WithEvents txtNotes As System.Windows.Forms.TextBox

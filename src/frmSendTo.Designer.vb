@@ -37,7 +37,7 @@ Partial Class frmSendTo
         Me.lblSM_Notes = New System.Windows.Forms.Label
         Me.lblSM_Phone = New System.Windows.Forms.Label
         Me.lblSM_FirstName = New System.Windows.Forms.Label
-        Me.lslSM_Company = New System.Windows.Forms.Label
+        Me.lblSM_Company = New System.Windows.Forms.Label
         Me.lblSM_LastName = New System.Windows.Forms.Label
         Me.TableLayoutPanel1.SuspendLayout()
         Me.gpxSentTo.SuspendLayout()
@@ -152,7 +152,7 @@ Partial Class frmSendTo
         Me.gbxMessage.Controls.Add(Me.lblSM_Notes)
         Me.gbxMessage.Controls.Add(Me.lblSM_Phone)
         Me.gbxMessage.Controls.Add(Me.lblSM_FirstName)
-        Me.gbxMessage.Controls.Add(Me.lslSM_Company)
+        Me.gbxMessage.Controls.Add(Me.lblSM_Company)
         Me.gbxMessage.Controls.Add(Me.lblSM_LastName)
         Me.gbxMessage.Location = New System.Drawing.Point(13, 91)
         Me.gbxMessage.Name = "gbxMessage"
@@ -234,14 +234,14 @@ Partial Class frmSendTo
         Me.lblSM_FirstName.TabIndex = 29
         Me.lblSM_FirstName.Text = "First Name"
         '
-        'lslSM_Company
+        'lblSM_Company
         '
-        Me.lslSM_Company.AutoSize = True
-        Me.lslSM_Company.Location = New System.Drawing.Point(256, 25)
-        Me.lslSM_Company.Name = "lslSM_Company"
-        Me.lslSM_Company.Size = New System.Drawing.Size(51, 13)
-        Me.lslSM_Company.TabIndex = 26
-        Me.lslSM_Company.Text = "Company"
+        Me.lblSM_Company.AutoSize = True
+        Me.lblSM_Company.Location = New System.Drawing.Point(256, 25)
+        Me.lblSM_Company.Name = "lblSM_Company"
+        Me.lblSM_Company.Size = New System.Drawing.Size(51, 13)
+        Me.lblSM_Company.TabIndex = 26
+        Me.lblSM_Company.Text = "Company"
         '
         'lblSM_LastName
         '
@@ -299,6 +299,6 @@ Partial Class frmSendTo
     Friend WithEvents lblSM_Notes As System.Windows.Forms.Label
     Friend WithEvents lblSM_Phone As System.Windows.Forms.Label
     Friend WithEvents lblSM_FirstName As System.Windows.Forms.Label
-    Friend WithEvents lslSM_Company As System.Windows.Forms.Label
+    Friend WithEvents lblSM_Company As System.Windows.Forms.Label
     Friend WithEvents lblSM_LastName As System.Windows.Forms.Label
 End Class
